@@ -11,7 +11,12 @@ Public Class Form1
         Dim Arot As New Stopwatch() 'objet Stopwatch
         Dim test As Boolean
         Dim y As Double 'variable du nombre à tester
-        ' CDbl throws on text that is not a number in the current culture.
+        ' CDbl throws on text that is not a number in the current culture, so such text is
+        ' answered with a message and not tested.
+        If Not IsNumeric(TextBox1.Text) Then
+            Label1.Text = "Entrez un nombre à tester."
+            Exit Sub
+        End If
         y = CDbl(TextBox1.Text) 'recuparation de la valeure du nombre
         'comptage du temps d execution a partir de ce point
         Arot.Start()
@@ -35,8 +40,8 @@ Module Module1
 
     Public Function isNP(ByVal Nb As Double) As Boolean
         'fonction principale - utilise l'algo de CribleEratostheneAmelioreJusquaUneLimite
-        'les nombres inferieurs a 2 ne sont pas premiers
-        If Nb < 2 Then
+        'les nombres inferieurs a 2 et ceux qui ne sont pas entiers ne sont pas premiers
+        If Nb < 2 Or Nb <> Int(Nb) Then
             Return False
         End If
         'racine de Nb (calculee avant le dernier test)
@@ -110,9 +115,9 @@ Module Module1
         'on a traverse la totalite de VctNb sans trouver de facteur
         'il reste donc a tester tous les nombres premiers jusqu'a la racines de Nb
 
-        'declaration d'un vecteur de travail pouvant recevoir 5628 valeurs
+        'declaration d'un vecteur de travail pouvant recevoir les 5760 restes premiers avec le bassin
         Dim vctNbP() As Integer
-        ReDim vctNbP(5627)
+        ReDim vctNbP(5760)
         'remplissage de vctNbp du tableau
 
         Dim i2 As Integer = 0
@@ -132,12 +137,21 @@ Module Module1
             End If
             For j = i To indexVctNb
                 'verification que l'on depasse pas le bassin
-                If VctNb(i) * VctNb(j) >= BassinPlusUn Then
+                ' BassinPlusUn itself (59 * 509) stands for the residue 1.
+                If VctNb(i) * VctNb(j) > BassinPlusUn Then
                     ' j only grows, so the products only grow after this point.
                     Exit For
                 End If
                 i2 += 1
                 vctNbP(i2) = VctNb(i) * VctNb(j)
+                ' Products of three primes from 17 on; four of them pass the bassin (17^4 = 83521).
+                For k = j To indexVctNb
+                    If VctNb(i) * VctNb(j) * VctNb(k) > BassinPlusUn Then
+                        Exit For
+                    End If
+                    i2 += 1
+                    vctNbP(i2) = VctNb(i) * VctNb(j) * VctNb(k)
+                Next
             Next
         Next
         'Maintenant on détermine l'ensemble des valeures de Nb possible par vctNbP(i) + multiple du bassin

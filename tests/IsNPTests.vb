@@ -23,6 +23,9 @@ Public Class IsNPTests
         Assert.False(NBP.Module1.isNP(999999999999))
         ' 30047 * 30059: both factors lie above the sieve list, so only the wheel loop finds them.
         Assert.False(NBP.Module1.isNP(903182773))
+        ' 35521 = 5491 + 30030 (5491 = 17 * 17 * 19) and 120121 = 1 + 4 * 30030: the wheel must try both.
+        Assert.False(NBP.Module1.isNP(1261741441))
+        Assert.False(NBP.Module1.isNP(14429054641))
     End Sub
 
     <Fact>

@@ -55,7 +55,7 @@ Public Class ProgramTests
 
     <Fact>
     Public Sub TestShowsWhetherTheTypedNumberIsPrime()
-        Dim prime = "", composite = ""
+        Dim prime = "", composite = "", notANumber = ""
         RunProgram(Sub(form)
                        form.TextBox1.Text = "1000000007"
                        form.Button1.PerformClick()
@@ -63,11 +63,15 @@ Public Class ProgramTests
                        form.TextBox1.Text = "999999999999"
                        form.Button1.PerformClick()
                        composite = form.Label1.Text
+                       form.TextBox1.Text = "abc"
+                       form.Button1.PerformClick()
+                       notANumber = form.Label1.Text
                        form.Close()
                    End Sub)
         Assert.StartsWith("Le nombre : 1000000007 est premier." & Environment.NewLine & "Temps : ", prime)
         Assert.EndsWith(" millisecondes", prime)
         Assert.StartsWith("Le nombre : 999999999999 n'est pas premier." & Environment.NewLine & "Temps : ", composite)
+        Assert.Equal("Entrez un nombre à tester.", notANumber)
     End Sub
 
     <Fact>
