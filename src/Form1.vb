@@ -54,11 +54,11 @@ Module Module1
         Dim Bassin As Integer = (2 * 3 * 5 * 7 * 11 * 13)
         Dim BassinPlusUn As Integer = Bassin + 1
         'definition d'une variable au cas ou ce ne sont pas des entiers
-        Dim LimiteExternePouetSuite As Integer
+        Dim LimiteExterne As Integer
         ' Slot i of CribleNon stands for the odd number 2i+3. 14014 slots reach 30031.
-        LimiteExternePouetSuite = (BassinPlusUn - 3) \ 2
+        LimiteExterne = (BassinPlusUn - 3) \ 2
         Dim CribleNon() As Boolean 'dimensionnement du crible
-        ReDim CribleNon(LimiteExternePouetSuite)
+        ReDim CribleNon(LimiteExterne)
 
         'Cribe
         Dim LimiteInterne As Integer
@@ -72,7 +72,7 @@ Module Module1
                 Dim premier As Integer = 2 * i + 3
                 ' Crossing off starts at the slot of premier squared, because smaller multiples
                 ' were already crossed off by smaller primes.
-                For j = CInt(premier ^ 2 - 3) \ 2 To LimiteExternePouetSuite Step premier
+                For j = CInt(premier ^ 2 - 3) \ 2 To LimiteExterne Step premier
                     CribleNon(j) = True
                 Next
             End If
@@ -80,11 +80,11 @@ Module Module1
 
         'Création du vecteur à la "mode C"(les indices se terminent à VctNb+1)
         Dim VctNb() As Integer
-        ReDim VctNb(0 To (LimiteExternePouetSuite + 1))
+        ReDim VctNb(0 To (LimiteExterne + 1))
 
         ' 2 sits at index 0, so 2,3,5,7,11,13 fill indices 0 to 5, which matches IndexBassin.
         VctNb(0) = 2
-        For i = 0 To LimiteExternePouetSuite
+        For i = 0 To LimiteExterne
             If CribleNon(i) = False Then
                 indexVctNb += 1
                 VctNb(indexVctNb) = 2 * i + 3
