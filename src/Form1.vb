@@ -8,7 +8,7 @@ Public Class Form1
 
     Private Sub Button1_Click(ByVal sender As System.Object, _
                   ByVal e As System.EventArgs) Handles Button1.Click
-        Dim Arot As New Stopwatch() 'objet Stopwatch
+        Dim Chrono As New Stopwatch() 'objet Stopwatch
         Dim test As Boolean
         Dim y As Double 'variable du nombre à tester
         ' CDbl throws on text that is not a number in the current culture, so such text is
@@ -19,18 +19,18 @@ Public Class Form1
         End If
         y = CDbl(TextBox1.Text) 'recuparation de la valeure du nombre
         'comptage du temps d execution a partir de ce point
-        Arot.Start()
+        Chrono.Start()
         'execution de la fonction isNP
         test = isNP(y)
         'le comptage s'arrete a ce point
-        Arot.Stop()
+        Chrono.Stop()
         'affichage du resultat en fonction du resultat de la fonction
         If test = True Then
             Label1.Text = "Le nombre : " & y.ToString & " est premier." _
-                    & System.Environment.NewLine & "Temps : " & Arot.Elapsed.TotalMilliseconds & " millisecondes"
+                    & System.Environment.NewLine & "Temps : " & Chrono.Elapsed.TotalMilliseconds & " millisecondes"
         Else
             Label1.Text = "Le nombre : " & y.ToString & " n'est pas premier." _
-                    & System.Environment.NewLine & "Temps : " & Arot.Elapsed.TotalMilliseconds & " millisecondes"
+                    & System.Environment.NewLine & "Temps : " & Chrono.Elapsed.TotalMilliseconds & " millisecondes"
         End If
 
     End Sub
